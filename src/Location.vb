@@ -1,0 +1,3 @@
+Public Class Location
+
+End Class

@@ -1,0 +1,4 @@
+Public Class LoggingKeyboardEventEntry
+    Inherits LoggingMainEventEntry
+
+End Class

@@ -1,0 +1,4 @@
+Public Class LoggingMouseEventEntry
+    Inherits LoggingMainEventEntry
+
+End Class

@@ -1,0 +1,4 @@
+Public Class LoggingMouseWheelEventEntry
+    Inherits LoggingMainEventEntry
+
+End Class

@@ -1,0 +1,4 @@
+Public Class LoggingScreenshotEventEntry
+    Inherits LoggingMainEventEntry
+
+End Class
