@@ -20,7 +20,7 @@ Public Class FBrowseTests
                 Catch ex As Exception
                     ' When Infos.txt cannot be read, the row keeps only the folder name; CrDate
                     ' and Email stay empty.
-                    newRow("TestName") = tst.Split("\"c).Last
+                    newRow("TestName") = IO.Path.GetFileName(tst)
                 End Try
                 tests.Rows.Add(newRow)
             Next
