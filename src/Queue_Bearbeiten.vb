@@ -7,26 +7,27 @@ Public Class Queue_Bearbeiten
     Shared mListOfAllTests As New List(Of String)
     Shared mListOfHPTests As New List(Of String)
     Shared mListOfLPTests As New List(Of String)
+    ' The queues lie beside Tests in the program's own folder, one folder for each queued test.
+    Shared ReadOnly mHPQueuePath As String = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Queue", "High_Priority")
+    Shared ReadOnly mLPQueuePath As String = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Queue", "Low_Priority")
 
     Private Sub Queue_Bearbeiten_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Error_Label.Hide()
         'Load all Tests
         Dim AllTests As New List(Of String)
         AllTests.AddRange(IO.Directory.GetDirectories(IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Tests")))
-        Dim Lines() As String
         If AllTests IsNot Nothing Then
             For Each line As String In AllTests
                 ' The last segment is the folder name, e.g. "...\Tests\Login" gives "Login".
-                Lines = line.Split("\")
-                mListOfAllTests.Add(Lines.Last)
-                lvAllTests.Items.Add(Lines.Last)
+                mListOfAllTests.Add(IO.Path.GetFileName(line))
+                lvAllTests.Items.Add(IO.Path.GetFileName(line))
             Next
         End If
 
 
         'Load all HP TEsts
         AllTests.Clear()
-        AllTests.AddRange(IO.Directory.GetDirectories("C:\MouseKeyboardLogger\Queue\High_Priority"))
+        AllTests.AddRange(IO.Directory.GetDirectories(mHPQueuePath))
         If AllTests IsNot Nothing Then
             For Each line As String In AllTests
                 Dim found As Boolean = True
@@ -43,9 +44,8 @@ Public Class Queue_Bearbeiten
                     ' and such a high-priority folder is deleted with all its contents.
                     IO.Directory.Delete(line, True)
                 Else
-                    Lines = line.Split("\")
-                    mListOfHPTests.Add(Lines.Last)
-                    lvHPTests.Items.Add(Lines.Last)
+                    mListOfHPTests.Add(IO.Path.GetFileName(line))
+                    lvHPTests.Items.Add(IO.Path.GetFileName(line))
                 End If
             Next
         End If
@@ -54,13 +54,11 @@ Public Class Queue_Bearbeiten
         'LoadLP all TEsts
         AllTests.Clear()
         ' These folders are loaded without a check against the test list, so none is deleted here.
-        AllTests.AddRange(IO.Directory.GetDirectories("C:\MouseKeyboardLogger\Queue\Low_Priority"))
+        AllTests.AddRange(IO.Directory.GetDirectories(mLPQueuePath))
         If AllTests IsNot Nothing Then
             For Each line As String In AllTests
-                Lines = line.Split("\")
-
-                mListOfLPTests.Add(Lines.Last)
-                lvLPTests.Items.Add(Lines.Last)
+                mListOfLPTests.Add(IO.Path.GetFileName(line))
+                lvLPTests.Items.Add(IO.Path.GetFileName(line))
             Next
         End If
 
@@ -146,15 +144,26 @@ Public Class Queue_Bearbeiten
     End Sub
 
     Private Sub Speichern_Click(sender As Object, e As EventArgs) Handles Speichern.Click
-        ' Saving only creates folders. A folder whose entry was removed from a list stays on disk.
+        ' Saving creates a folder for each listed test and removes the folders of the loaded
+        ' entries that were taken off a list.
         For Each lps As ListViewItem In lvHPTests.Items
-            If Not IO.Directory.Exists("C:\MouseKeyboardLogger\Queue\High_Priority\" + lps.Text) Then
-                IO.Directory.CreateDirectory("C:\MouseKeyboardLogger\Queue\High_Priority\" + lps.Text)
+            If Not IO.Directory.Exists(IO.Path.Combine(mHPQueuePath, lps.Text)) Then
+                IO.Directory.CreateDirectory(IO.Path.Combine(mHPQueuePath, lps.Text))
             End If
         Next
         For Each hps As ListViewItem In lvLPTests.Items
-            If Not IO.Directory.Exists("C:\MouseKeyboardLogger\Queue\Low_Priority\" + hps.Text) Then
-                IO.Directory.CreateDirectory("C:\MouseKeyboardLogger\Queue\Low_Priority\" + hps.Text)
+            If Not IO.Directory.Exists(IO.Path.Combine(mLPQueuePath, hps.Text)) Then
+                IO.Directory.CreateDirectory(IO.Path.Combine(mLPQueuePath, hps.Text))
+            End If
+        Next
+        removeUnlisted(mListOfHPTests, lvHPTests, mHPQueuePath)
+        removeUnlisted(mListOfLPTests, lvLPTests, mLPQueuePath)
+    End Sub
+
+    Private Shared Sub removeUnlisted(loadedTests As List(Of String), lv As ListView, queuePath As String)
+        For Each tst In loadedTests
+            If Not lv.Items.Cast(Of ListViewItem).Any(Function(itm) itm.Text.Equals(tst)) AndAlso IO.Directory.Exists(IO.Path.Combine(queuePath, tst)) Then
+                IO.Directory.Delete(IO.Path.Combine(queuePath, tst), True)
             End If
         Next
     End Sub
@@ -179,7 +188,7 @@ Public Class Queue_Bearbeiten
 
     Private Sub Queue_Bearbeiten_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If MsgBox("Wollen Sie Ihre Änderungen Speichern?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            MsgBox("speichern")
+            Speichern_Click(sender, e)
         End If
         ' This runs on every close path, including the title-bar close button.
         clearAll()
