@@ -90,9 +90,10 @@ Public Class LoggerConfig
             If System.IO.File.Exists(_filename) Then
                 If Not System.IO.Directory.Exists(IO.Path.GetDirectoryName(_filename) + "\ArchivedBackups") Then System.IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(_filename) + "\ArchivedBackups")
                 ' The backup is named LoggerConfig plus a yyyyMMddHHmmss stamp plus .xml, so a
-                ' second save within the same second hits an existing target, and nothing is
-                ' written.
-                System.IO.File.Move(_filename, IO.Path.GetDirectoryName(_filename) + "\ArchivedBackups\" + IO.Path.GetFileNameWithoutExtension(_filename) + Now.ToString("yyyyMMddHHmmss") + IO.Path.GetExtension(_filename))
+                ' second save within the same second replaces that second's backup.
+                Dim _backup = IO.Path.GetDirectoryName(_filename) + "\ArchivedBackups\" + IO.Path.GetFileNameWithoutExtension(_filename) + Now.ToString("yyyyMMddHHmmss") + IO.Path.GetExtension(_filename)
+                If System.IO.File.Exists(_backup) Then System.IO.File.Delete(_backup)
+                System.IO.File.Move(_filename, _backup)
             End If
             ' The old file was moved away, so OpenOrCreate always starts an empty file here and
             ' leaves no trailing bytes.
