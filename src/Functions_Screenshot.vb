@@ -34,8 +34,8 @@ Public Class Functions_Screenshot
                                 If Path_RecordedSecondly <> "NOSCREENSHOT" Then
                                     Using Bitmap_RecordedSecondly As Bitmap = New Bitmap(Image_RecordedSecondly, Image_Recorded.Size)
                                         Dim y As Integer, x As Integer
-                                        For y = 1 To (Image_Recorded.Height - 1)
-                                            For x = 1 To (Image_Recorded.Width - 1)
+                                        For y = 0 To (Image_Recorded.Height - 1)
+                                            For x = 0 To (Image_Recorded.Width - 1)
                                                 If Bitmap_Recorded.GetPixel(x, y) <> Bitmap_Compare.GetPixel(x, y) Then
                                                     ' Any mask pixel that is not fully opaque white
                                                     ' hides the difference at that position.
@@ -57,8 +57,8 @@ Public Class Functions_Screenshot
                                     End Using
                                 Else
                                     Dim y As Integer, x As Integer
-                                    For y = 1 To (Image_Recorded.Height - 1)
-                                        For x = 1 To (Image_Recorded.Width - 1)
+                                    For y = 0 To (Image_Recorded.Height - 1)
+                                        For x = 0 To (Image_Recorded.Width - 1)
                                             If Bitmap_Recorded.GetPixel(x, y) <> Bitmap_Compare.GetPixel(x, y) Then
                                                 If Bitmap_Exceptional.GetPixel(x, y).ToArgb = Color.White.ToArgb Then
                                                     True_Difference += 1
@@ -94,8 +94,8 @@ Public Class Functions_Screenshot
 
         Using BMP_Exceptional As New Bitmap(Image.FromStream(Play.FileToMemoryStream(SourcePath))), EditedBMP As Bitmap = New Bitmap(CType(BMP_Exceptional.Clone, Bitmap))
             Dim y As Integer, x As Integer
-            For y = 1 To (EditedBMP.Height - 1)
-                For x = 1 To (EditedBMP.Width - 1)
+            For y = 0 To (EditedBMP.Height - 1)
+                For x = 0 To (EditedBMP.Width - 1)
                     If EditedBMP.GetPixel(x, y).ToArgb <> Color.White.ToArgb Then
                         EditedBMP.SetPixel(x, y, Color.Black)
                     End If
@@ -164,13 +164,13 @@ Public Class Functions_Screenshot
     End Function
 
     ''' <summary>
-    ''' The mask lives in a subfolder named after the screenshot, unlike the other derived files,
-    ''' which append a suffix.
+    ''' The mask lies beside the screenshot with the suffix _Exceptional, like the other derived
+    ''' files.
     ''' </summary>
     Public Shared Function GetExeptionalPathFromRecordedPath(RecordedScreenshotPath As String) As String
         Dim ReturnExceptionalPath As String = ""
 
-        ReturnExceptionalPath = IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath, "Exceptional.png"})
+        ReturnExceptionalPath = IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_Exceptional.png"})
 
 
         Return ReturnExceptionalPath
