@@ -10,6 +10,8 @@ Public Class Queue_Bearbeiten
     ' The queues lie beside Tests in the program's own folder, one folder for each queued test.
     Shared ReadOnly mHPQueuePath As String = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Queue", "High_Priority")
     Shared ReadOnly mLPQueuePath As String = IO.Path.Combine(System.AppDomain.CurrentDomain.BaseDirectory, "Queue", "Low_Priority")
+    ' Set when Abbrechen discards the edits, so closing does not offer to save them.
+    Private mDiscarded As Boolean
 
     Private Sub Queue_Bearbeiten_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Error_Label.Hide()
@@ -144,8 +146,8 @@ Public Class Queue_Bearbeiten
     End Sub
 
     Private Sub Speichern_Click(sender As Object, e As EventArgs) Handles Speichern.Click
-        ' Saving creates a folder for each listed test and removes the folders of the loaded
-        ' entries that were taken off a list.
+        ' Saving creates a folder for each listed test and removes every queue folder whose
+        ' entry is no longer listed.
         For Each lps As ListViewItem In lvHPTests.Items
             If Not IO.Directory.Exists(IO.Path.Combine(mHPQueuePath, lps.Text)) Then
                 IO.Directory.CreateDirectory(IO.Path.Combine(mHPQueuePath, lps.Text))
@@ -156,14 +158,14 @@ Public Class Queue_Bearbeiten
                 IO.Directory.CreateDirectory(IO.Path.Combine(mLPQueuePath, hps.Text))
             End If
         Next
-        removeUnlisted(mListOfHPTests, lvHPTests, mHPQueuePath)
-        removeUnlisted(mListOfLPTests, lvLPTests, mLPQueuePath)
+        removeUnlisted(lvHPTests, mHPQueuePath)
+        removeUnlisted(lvLPTests, mLPQueuePath)
     End Sub
 
-    Private Shared Sub removeUnlisted(loadedTests As List(Of String), lv As ListView, queuePath As String)
-        For Each tst In loadedTests
-            If Not lv.Items.Cast(Of ListViewItem).Any(Function(itm) itm.Text.Equals(tst)) AndAlso IO.Directory.Exists(IO.Path.Combine(queuePath, tst)) Then
-                IO.Directory.Delete(IO.Path.Combine(queuePath, tst), True)
+    Private Shared Sub removeUnlisted(lv As ListView, queuePath As String)
+        For Each folder In IO.Directory.GetDirectories(queuePath)
+            If Not lv.Items.Cast(Of ListViewItem).Any(Function(itm) itm.Text.Equals(IO.Path.GetFileName(folder))) Then
+                IO.Directory.Delete(folder, True)
             End If
         Next
     End Sub
@@ -173,8 +175,9 @@ Public Class Queue_Bearbeiten
         ' Cancel keeps the dialog open with the edits intact.
         If MsgBox("Wollen Sie alle Änderungen verwerfen und ohne zu Speichern fortfahren?", MsgBoxStyle.OkCancel, "Abbrechen") = MsgBoxResult.Ok Then
             clearAll()
-            ' Close raises FormClosing, which asks again and calls clearAll a second time.
-            ' Clearing empty lists is harmless.
+            ' Close raises FormClosing, which then skips the save question and calls clearAll a
+            ' second time. Clearing empty lists is harmless.
+            mDiscarded = True
             Me.Close()
         End If
 
@@ -182,12 +185,12 @@ Public Class Queue_Bearbeiten
     End Sub
 
     Private Sub Schließen_Click(sender As Object, e As EventArgs) Handles Schließen.Click
-        clearAll()
+        ' FormClosing asks whether to save, then clears the lists.
         Me.Close()
     End Sub
 
     Private Sub Queue_Bearbeiten_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If MsgBox("Wollen Sie Ihre Änderungen Speichern?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+        If Not mDiscarded AndAlso MsgBox("Wollen Sie Ihre Änderungen Speichern?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Speichern_Click(sender, e)
         End If
         ' This runs on every close path, including the title-bar close button.

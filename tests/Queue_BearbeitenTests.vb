@@ -65,15 +65,35 @@ Public Class Queue_BearbeitenTests
     End Sub
 
     <Fact>
-    Public Sub SavingAfterTakingAllOffRemovesEveryLoadedFolder()
+    Public Sub SavingAfterTakingAllOffRemovesEveryQueuedFolder()
         Arrange()
         Using queue As New Queue_Bearbeiten
             queue.Show()
+            SelectOnly(queue.lvAllTests, "Logout")
+            queue.addHPSingle.PerformClick()
+            queue.Speichern.PerformClick()
             queue.deleteHPAll.PerformClick()
             queue.deleteLPAll.PerformClick()
             queue.Speichern.PerformClick()
         End Using
         Assert.Empty(Folders(HighPriority))
         Assert.Empty(Folders(LowPriority))
+    End Sub
+
+    <Fact>
+    Public Sub CloseSavesOnYesAndCancelDiscardsWithoutAskingAgain()
+        Arrange()
+        Dim queue As New Queue_Bearbeiten
+        queue.Show()
+        SelectOnly(queue.lvAllTests, "Logout")
+        queue.addHPSingle.PerformClick()
+        Assert.Equal(1, AnswerMessageBoxes(Sub() queue.Schließen.PerformClick(), "Yes"))
+        Assert.Equal({"Login", "Logout"}, Folders(HighPriority))
+
+        queue = New Queue_Bearbeiten
+        queue.Show()
+        queue.deleteHPAll.PerformClick()
+        Assert.Equal(1, AnswerMessageBoxes(Sub() queue.Abbrechen.PerformClick(), "OK", "Yes"))
+        Assert.Equal({"Login", "Logout"}, Folders(HighPriority))
     End Sub
 End Class

@@ -35,4 +35,25 @@ Module TestFolders
                               End Sub
         poll.Start()
     End Sub
+
+    ''' <summary>
+    ''' Runs the action and answers each MsgBox that it opens with the button that shows one of the
+    ''' answers; returns how many boxes were answered.
+    ''' </summary>
+    Function AnswerMessageBoxes(action As Action, ParamArray answers As String()) As Integer
+        Dim answered As Integer
+        Using poll As New Timer With {.Interval = 50}
+            AddHandler poll.Tick, Sub()
+                                      For Each box In Application.OpenForms.Cast(Of Form).ToList
+                                          Dim button = box.Controls.OfType(Of Button).FirstOrDefault(Function(b) answers.Contains(b.Text))
+                                          If button Is Nothing Then Continue For
+                                          answered += 1
+                                          button.PerformClick()
+                                      Next
+                                  End Sub
+            poll.Start()
+            action()
+        End Using
+        Return answered
+    End Function
 End Module
