@@ -35,7 +35,9 @@ Public Class FBrowseTests
     End Sub
 
     Private Sub btn_confirm_Click(sender As Object, e As EventArgs) Handles btn_confirm.Click
-        ' Returns the shown name, which is the folder name for unreadable tests.
+        ' Returns the shown name, which is the folder name for unreadable tests. Without a
+        ' selected row the dialog stays open.
+        If DGV_Tests.SelectedRows.Count = 0 Then Return
         TestName = CStr(DGV_Tests.SelectedRows.Item(0).Cells(colName.Name).Value)
 
         Me.DialogResult = DialogResult.OK

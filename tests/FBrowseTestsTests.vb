@@ -14,6 +14,8 @@ Public Class FBrowseTestsTests
             Assert.Equal(DBNull.Value, rows(2).Cells(browser.colCrDate.Name).Value)
 
             browser.DGV_Tests.ClearSelection()
+            browser.btn_confirm.PerformClick()
+            Assert.Equal(DialogResult.None, browser.DialogResult)
             rows(1).Selected = True
             browser.btn_confirm.PerformClick()
             Assert.Equal("Login", browser.TestName)
