@@ -25,7 +25,7 @@ Partial Class Queue_Bearbeiten
         Me.components = New System.ComponentModel.Container()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.lvAllTests = New System.Windows.Forms.ListView()
-        Me.Name = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.colName = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.lvHPTests = New System.Windows.Forms.ListView()
         Me.addHPSingle = New System.Windows.Forms.Button()
         Me.addHPAll = New System.Windows.Forms.Button()
@@ -88,7 +88,7 @@ Partial Class Queue_Bearbeiten
         Me.lvAllTests.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
-        Me.lvAllTests.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.Name})
+        Me.lvAllTests.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.colName})
         Me.lvAllTests.Cursor = System.Windows.Forms.Cursors.Default
         Me.lvAllTests.GridLines = True
         Me.lvAllTests.Location = New System.Drawing.Point(0, 0)
@@ -101,10 +101,10 @@ Partial Class Queue_Bearbeiten
         Me.lvAllTests.UseCompatibleStateImageBehavior = False
         Me.lvAllTests.View = System.Windows.Forms.View.Tile
         '
-        'Name
+        'colName
         '
-        Me.Name.Text = "Name"
-        Me.Name.Width = 400
+        Me.colName.Text = "Name"
+        Me.colName.Width = 400
         '
         'lvHPTests
         '
@@ -316,6 +316,7 @@ Partial Class Queue_Bearbeiten
         Me.Controls.Add(Me.Abbrechen)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Name = "Queue_Bearbeiten"
         Me.Text = "Edit Queue"
         Me.TableLayoutPanel1.ResumeLayout(False)
         Me.TableLayoutPanel1.PerformLayout()
@@ -342,5 +343,5 @@ Partial Class Queue_Bearbeiten
     Friend WithEvents Info As ToolTip
     Friend WithEvents Speichern As Button
     Friend WithEvents Error_Label As Label
-    Friend WithEvents Name As ColumnHeader
+    Friend WithEvents colName As ColumnHeader
 End Class
