@@ -55,6 +55,7 @@ Public Class Functions_Screenshot
                                             Next
                                         Next
                                     End Using
+                                    Image_RecordedSecondly.Dispose()
                                 Else
                                     Dim y As Integer, x As Integer
                                     For y = 0 To (Image_Recorded.Height - 1)
@@ -92,7 +93,7 @@ Public Class Functions_Screenshot
     Public Shared Function ExceptionalPathToBlack(SourcePath As String) As Bitmap
         Dim oReturnBMP As Bitmap = Nothing
 
-        Using BMP_Exceptional As New Bitmap(Image.FromStream(Play.FileToMemoryStream(SourcePath))), EditedBMP As Bitmap = New Bitmap(CType(BMP_Exceptional.Clone, Bitmap))
+        Using tStream = Play.FileToMemoryStream(SourcePath), tImage = Image.FromStream(tStream), BMP_Exceptional As New Bitmap(tImage), tClone As Bitmap = CType(BMP_Exceptional.Clone, Bitmap), EditedBMP As Bitmap = New Bitmap(tClone)
             Dim y As Integer, x As Integer
             For y = 0 To (EditedBMP.Height - 1)
                 For x = 0 To (EditedBMP.Width - 1)
@@ -113,34 +114,43 @@ Public Class Functions_Screenshot
     ''' the underlying content stays faintly visible. The caller owns the returned bitmap.
     ''' </summary>
     Public Shared Function GetHighlightedDifferencesScreenshot(SourcePath As String, tFalsePixelList As List(Of PixelToHighlight)) As Bitmap
-        Dim tBMP As New Bitmap(Image.FromStream(Play.FileToMemoryStream(SourcePath)))
-        Dim tEditBMP As New Bitmap(CType(tBMP.Clone(), Bitmap))
+        Dim tStream = Play.FileToMemoryStream(SourcePath)
+        Dim tImage = Image.FromStream(tStream)
+        Dim tBMP As New Bitmap(tImage)
+        Dim tClone = CType(tBMP.Clone(), Bitmap)
+        Dim tEditBMP As New Bitmap(tClone)
         Dim tGraph As Graphics = Graphics.FromImage(tEditBMP)
+        Dim tBrush As New SolidBrush(Color.FromArgb(200, 255, 0, 220))
         For Each tPixel As PixelToHighlight In tFalsePixelList
-            Dim tBrush As New SolidBrush(Color.FromArgb(200, 255, 0, 220))
             tGraph.FillRectangle(tBrush, tPixel.XCoordinate, tPixel.YCoordinate, 1, 1)
         Next
+        tBrush.Dispose()
         tGraph.Dispose()
         tBMP.Dispose()
+        tClone.Dispose()
+        tImage.Dispose()
+        tStream.Dispose()
         Return tEditBMP
     End Function
     Public Shared Function RecordScreenshot() As Bitmap
-        ' The bitmap is sized for screens placed side by side. Two 1920x1080 screens and one
-        ' 1280x1024 screen give 5120x1080.
-        Dim tWidth As Integer = Windows.Forms.Screen.AllScreens.Sum(Function(s) s.Bounds.Width)
-        Dim tHeight As Integer = Windows.Forms.Screen.AllScreens.Max(Function(s) s.Bounds.Height)
+        ' The bitmap is sized to the virtual screen, the rectangle around all screens. Two
+        ' 1920x1080 screens and one 1280x1024 screen side by side give 5120x1080.
+        Dim tWidth As Integer = SystemInformation.VirtualScreen.Width
+        Dim tHeight As Integer = SystemInformation.VirtualScreen.Height
 
         Dim tBMP As New Bitmap(tWidth, tHeight)
         Dim tGraph As Graphics = Graphics.FromImage(tBMP)
         ' Copying starts at the virtual screen origin, which is negative when a screen lies left
         ' of or above the primary screen.
         tGraph.CopyFromScreen(SystemInformation.VirtualScreen.X, SystemInformation.VirtualScreen.Y, 0, 0, SystemInformation.VirtualScreen.Size)
+        tGraph.Dispose()
         Return tBMP
     End Function
 
     ''' <summary>
-    ''' Returns every file in the recording's screenshot folder whose full path contains the given
-    ''' name, so the _Compare, _Highlighted and similar variants match too.
+    ''' Returns every file in the recording's screenshot folder that is named after the given name,
+    ''' alone or followed by an underscore, so the _Compare, _Highlighted and similar variants match
+    ''' too, and Shot1 does not find Shot10.
     ''' </summary>
     Public Shared Function GetFullRecordedPathFromRecordedPath(RecordedScreenshotPath As String) As String()
         Dim ReturnExceptionalPath As String = ""
@@ -155,7 +165,8 @@ Public Class Functions_Screenshot
         List_Screenshots.AddRange(IO.Directory.GetFiles(ScreenshotPath))
 
         For Each tName In List_Screenshots
-            If tName.Contains(RecordedScreenshotPath) Then
+            Dim tFile = IO.Path.GetFileNameWithoutExtension(tName)
+            If tFile = RecordedScreenshotPath OrElse tFile.StartsWith(RecordedScreenshotPath & "_") Then
                 ReturnList.Add(tName)
             End If
         Next
