@@ -32,17 +32,17 @@ Public Class Queue_Bearbeiten
         AllTests.AddRange(IO.Directory.GetDirectories(mHPQueuePath))
         If AllTests IsNot Nothing Then
             For Each line As String In AllTests
-                Dim found As Boolean = True
+                Dim notListed As Boolean = True
                 ' Names are matched against lvAllTests, so the all-tests pass above must run
                 ' first. Otherwise every high-priority folder would be deleted. The comparison is
                 ' case-sensitive.
                 For Each singleTest As ListViewItem In lvAllTests.Items
                     If IO.Path.GetFileName(line).Equals(singleTest.Text) Then
-                        found = False
+                        notListed = False
                     End If
                 Next
-                If found Then
-                    ' found stays True only when no entry in lvAllTests has this folder's name,
+                If notListed Then
+                    ' notListed stays True only when no entry in lvAllTests has this folder's name,
                     ' and such a high-priority folder is deleted with all its contents.
                     IO.Directory.Delete(line, True)
                 Else
@@ -148,14 +148,14 @@ Public Class Queue_Bearbeiten
     Private Sub Speichern_Click(sender As Object, e As EventArgs) Handles Speichern.Click
         ' Saving creates a folder for each listed test and removes every queue folder whose
         ' entry is no longer listed.
-        For Each lps As ListViewItem In lvHPTests.Items
-            If Not IO.Directory.Exists(IO.Path.Combine(mHPQueuePath, lps.Text)) Then
-                IO.Directory.CreateDirectory(IO.Path.Combine(mHPQueuePath, lps.Text))
+        For Each hps As ListViewItem In lvHPTests.Items
+            If Not IO.Directory.Exists(IO.Path.Combine(mHPQueuePath, hps.Text)) Then
+                IO.Directory.CreateDirectory(IO.Path.Combine(mHPQueuePath, hps.Text))
             End If
         Next
-        For Each hps As ListViewItem In lvLPTests.Items
-            If Not IO.Directory.Exists(IO.Path.Combine(mLPQueuePath, hps.Text)) Then
-                IO.Directory.CreateDirectory(IO.Path.Combine(mLPQueuePath, hps.Text))
+        For Each lps As ListViewItem In lvLPTests.Items
+            If Not IO.Directory.Exists(IO.Path.Combine(mLPQueuePath, lps.Text)) Then
+                IO.Directory.CreateDirectory(IO.Path.Combine(mLPQueuePath, lps.Text))
             End If
         Next
         removeUnlisted(lvHPTests, mHPQueuePath)
@@ -171,7 +171,6 @@ Public Class Queue_Bearbeiten
     End Sub
 
     Private Sub Abbrechen_Click(sender As Object, e As EventArgs) Handles Abbrechen.Click
-        Dim mFound As Boolean = False
         ' Cancel keeps the dialog open with the edits intact.
         If MsgBox("Wollen Sie alle Änderungen verwerfen und ohne zu Speichern fortfahren?", MsgBoxStyle.OkCancel, "Abbrechen") = MsgBoxResult.Ok Then
             clearAll()
