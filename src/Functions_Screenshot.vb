@@ -153,10 +153,6 @@ Public Class Functions_Screenshot
     ''' too, and Shot1 does not find Shot10.
     ''' </summary>
     Public Shared Function GetFullRecordedPathFromRecordedPath(RecordedScreenshotPath As String) As String()
-        Dim ReturnExceptionalPath As String = ""
-
-        ReturnExceptionalPath = IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + ".png"})
-
         Dim ReturnList As New List(Of String)
         Dim List_Screenshots As New List(Of String)
 
@@ -179,46 +175,21 @@ Public Class Functions_Screenshot
     ''' files.
     ''' </summary>
     Public Shared Function GetExeptionalPathFromRecordedPath(RecordedScreenshotPath As String) As String
-        Dim ReturnExceptionalPath As String = ""
-
-        ReturnExceptionalPath = IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_Exceptional.png"})
-
-
-        Return ReturnExceptionalPath
+        Return IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_Exceptional.png"})
     End Function
 
-    Public Shared Function GetComparePathFromRecordedPath(RecordedScreenshotPath As String)
-        Dim ReturnExceptionalPath As String = ""
-
-        ReturnExceptionalPath = IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_Compare.png"})
-
-
-        Return ReturnExceptionalPath
+    Public Shared Function GetComparePathFromRecordedPath(RecordedScreenshotPath As String) As String
+        Return IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_Compare.png"})
     End Function
 
-    Public Shared Function GetHighlightedPathFromRecordedPath(RecordedScreenshotPath As String)
-        Dim ReturnExceptionalPath As String = ""
-
-        ReturnExceptionalPath = IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_Highlighted.png"})
-
-
-        Return ReturnExceptionalPath
+    Public Shared Function GetHighlightedPathFromRecordedPath(RecordedScreenshotPath As String) As String
+        Return IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_Highlighted.png"})
     End Function
-    Public Shared Function GetSecondlyRecordedPathFromRecordedPath(RecordedScreenshotPath As String)
-        Dim ReturnExceptionalPath As String = ""
-
-        ReturnExceptionalPath = IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_SecondCompare.png"})
-
-
-        Return ReturnExceptionalPath
+    Public Shared Function GetSecondlyRecordedPathFromRecordedPath(RecordedScreenshotPath As String) As String
+        Return IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_SecondCompare.png"})
     End Function
-    Public Shared Function GetHighlightedExceptionalPathFromRecordedPath(RecordedScreenshotPath As String)
-        Dim ReturnExceptionalPath As String = ""
-
-        ReturnExceptionalPath = IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_HighlightedExceptional.png"})
-
-
-        Return ReturnExceptionalPath
+    Public Shared Function GetHighlightedExceptionalPathFromRecordedPath(RecordedScreenshotPath As String) As String
+        Return IO.Path.Combine(New String() {System.AppDomain.CurrentDomain.BaseDirectory, "Tests", LoggingMain.gRecordingName, "Screenshots", RecordedScreenshotPath + "_HighlightedExceptional.png"})
     End Function
 
     Public Shared Function getWrongPixel()
